@@ -25,7 +25,7 @@ Public Class dlgSut
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         cxbRegKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\MelnoLix\ConvertXBatch", True)
         cxbRegKey.SetValue("NoShutdown", "True")
-        cxbRegKey.Close()
+        cxbRegKey.Flush()
         ' Stop ticks so shutDown cannot run after cancelling.
         Timer1.Enabled = False
         Me.Close()

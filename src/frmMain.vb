@@ -413,9 +413,7 @@ Public Class frmMain
         chkPreview.Checked = defPreview
         showInfo = cxbRegKey.GetValue("ShowInfo")
         chkInfo.Checked = showInfo
-        ' Registry value names are case-insensitive, so "showLog" here is the same value btnSave
-        ' writes as "ShowLog".
-        showLog = cxbRegKey.GetValue("showLog")
+        showLog = cxbRegKey.GetValue("ShowLog")
         chkLog.Checked = showLog
         defMinimize = cxbRegKey.GetValue("Minimize")
         chkMin.Checked = defMinimize
@@ -904,6 +902,8 @@ Public Class frmMain
     ''' </summary>
     Private Sub statTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles statTimer.Tick
 
+        ' Under Mono an open handle keeps this program's old copy of the key, so the converter's writes are not seen.
+        RegKey.Close()
         RegKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\VSO\ConvertXtoDVD", True)
         Dim status As String = RegKey.GetValue("Completion_Status")
         Select Case status

@@ -23,7 +23,7 @@ Public Class frmPrior
                 cxbRegKey.SetValue("cPrior", "7")
         End Select
 
-        cxbRegKey.Close()
+        cxbRegKey.Flush()
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

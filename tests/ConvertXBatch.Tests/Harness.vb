@@ -1,0 +1,65 @@
+''' <summary>
+''' Starts frmMain as the program does, with the converter stand-in installed in the test's own
+''' registry (HOME and MONO_REGISTRY_PATH point at temporary folders), and drives its dialogs.
+''' </summary>
+Module Harness
+
+    Public ReadOnly Converter As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/ConvertXtoDVD/bin/Debug/net48/ConvertXtoDVD"))
+    Public ReadOnly WorkFolder As String = Path.Combine(Path.GetTempPath(), "cxb-dvd-" & Process.GetCurrentProcess().Id)
+    Private installed As Boolean
+
+    Function StartMain() As frmMain
+        If Not installed Then
+            Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "1")
+            Process.Start(Converter, "/install """ & WorkFolder & """").WaitForExit()
+            installed = True
+        End If
+        Dim main As New frmMain
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    Function NewFile(ByVal name As String) As String
+        Dim file As String = Path.Combine(WorkFolder, name)
+        IO.File.WriteAllText(file, name)
+        Return file
+    End Function
+
+    Function ConverterKey(ByVal name As String) As RegistryKey
+        Return Registry.CurrentUser.OpenSubKey("SOFTWARE\VSO\ConvertXtoDVD" & name, True)
+    End Function
+
+    ''' <summary>Pumps messages, as the program's loop would, until done() or the seconds run out.</summary>
+    Function WaitFor(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30) As Boolean
+        Dim until As DateTime = Now.AddSeconds(seconds)
+        While Not done() AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        End While
+        Return done()
+    End Function
+
+    ''' <summary>Runs act on the first shown form of type T, from inside the modal loop that shows it.</summary>
+    Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each shown As Form In Application.OpenForms
+                                       If TypeOf shown Is T AndAlso shown.Visible Then
+                                           timer.Dispose()
+                                           act(DirectCast(shown, T))
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Function LogHas(ByVal main As frmMain, ByVal text As String) As Boolean
+        For Each entry As ListViewItem In main.lstLog.Items
+            If entry.SubItems(1).Text = text Then Return True
+        Next
+        Return False
+    End Function
+
+End Module
