@@ -372,6 +372,10 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' Mono raises Load again whenever hideCXB or showCXB recreates the window; run it once, as .NET does.
+        Static loaded As Boolean
+        If loaded Then Exit Sub
+        loaded = True
         addLogEntry("ConvertXBatch started.")
         ' This must run before statTimer starts below. The first tick then shows "idle" rather
         ' than a status left over from an earlier run.
@@ -546,13 +550,13 @@ Public Class frmMain
 
     Private Sub WebToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebToolStripMenuItem.Click
 
-        Process.Start("http://www.cxbatch-home.example")
+        Process.Start("xdg-open", "http://www.cxbatch-home.example")
 
     End Sub
 
     Private Sub HelpToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpToolStripMenuItem1.Click
 
-        Process.Start("http://www.cxbatch-home.example/?catid=2&blogid=1")
+        Process.Start("xdg-open", "http://www.cxbatch-home.example/?catid=2&blogid=1")
 
     End Sub
 
