@@ -40,6 +40,12 @@ Module Harness
         Return done()
     End Function
 
+    ''' <summary>Pumps messages until the batch thread of main has ended; the Dispose that follows must not race its last tray tip.</summary>
+    Function BatchEnded(ByVal main As frmMain) As Boolean
+        Dim batch As Threading.Thread = GetType(frmMain).GetField("myThread", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main)
+        Return WaitFor(Function() Not batch.IsAlive, 40)
+    End Function
+
     ''' <summary>Runs act on the first shown form of type T, from inside the modal loop that shows it.</summary>
     Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
         Dim timer As New Timer With {.Interval = 100}

@@ -88,9 +88,227 @@ Public Class MainFormTests
             main.addFile(NewFile("present.avi"))
             main.addFile(Path.Combine(WorkFolder, "missing.avi"))
             main.btnStart.PerformClick()
-            Assert.True(WaitFor(Function() main.listLog.Items(1).BackColor <> Color.White))
+            Assert.True(BatchEnded(main))
             Assert.Equal(Color.Green, main.listLog.Items(0).BackColor)
             Assert.Equal(Color.Red, main.listLog.Items(1).BackColor)
+        End Using
+    End Sub
+
+    Private Shared Function Column(ByVal main As frmMain, ByVal index As Integer) As String()
+        Return main.listLog.Items.Cast(Of ListViewItem).Select(Function(row) row.SubItems(index).Text).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub DroppedFilesAreQueuedByExtensionWithTheDefaults()
+        Using main As frmMain = StartMain()
+            Dim dropped As String() = {"/v/clip.MKV", "/v/list.txt", "/v/disc.xToDVD", "/v/notes.doc"}
+            Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, dropped), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.listLog, New Object() {drop})
+            Assert.Equal(New String() {"File", "Multi", "Project"}, Column(main, 0))
+            Assert.Equal(dropped.Take(3).ToArray(), Column(main, 1))
+            Assert.All(Column(main, 2), Sub(priority) Assert.Equal(main.txtPrior.Value.ToString, priority))
+            Assert.All(Column(main, 3), Sub(preview) Assert.Equal(main.chkPreview.Checked.ToString, preview))
+            Assert.All(Column(main, 4), Sub(overwrite) Assert.Equal(main.chkOverwrite.Checked.ToString, overwrite))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ButtonsActOnTheTickedRowOnly()
+        Using main As frmMain = StartMain()
+            For Each name As String In {"a.avi", "b.avi", "c.avi"}
+                main.addFile(name)
+            Next
+            Dim unticked As String() = {Column(main, 3)(0), Column(main, 4)(0)}
+            main.listLog.Items(1).Checked = True
+            main.btnPrevOff.PerformClick()
+            main.btnOverwriteOn.PerformClick()
+            Assert.Equal({"False", "True"}, {Column(main, 3)(1), Column(main, 4)(1)})
+            main.btnPrevOn.PerformClick()
+            main.btnOverwriteOff.PerformClick()
+            Assert.Equal({"True", "False"}, {Column(main, 3)(1), Column(main, 4)(1)})
+            Assert.Equal(unticked, {Column(main, 3)(0), Column(main, 4)(0)})
+            ' Up twice and down three times: the top and bottom rows stay where they are.
+            main.btnMoveUp.PerformClick()
+            main.btnMoveUp.PerformClick()
+            Assert.Equal({"b.avi", "a.avi", "c.avi"}, Column(main, 1))
+            main.btnMoveDown.PerformClick()
+            main.btnMoveDown.PerformClick()
+            main.btnMoveDown.PerformClick()
+            Assert.Equal({"a.avi", "c.avi", "b.avi"}, Column(main, 1))
+            main.btnDelete.PerformClick()
+            Assert.Equal({"a.avi", "c.avi"}, Column(main, 1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub JobSettingsFollowTheRowAndTheStatusColoursIt()
+        Using main As frmMain = StartMain()
+            main.addFile("on.avi")
+            main.addFile("off.avi")
+            main.listLog.Items(0).SubItems(3).Text = "True"
+            main.listLog.Items(1).SubItems(3).Text = "False"
+            main.setJobSettings(0)
+            Assert.Equal(1, ConverterKey("").GetValue("Dkp_Preview_Visible"))
+            main.setJobSettings(1)
+            Assert.Equal(0, ConverterKey("").GetValue("Dkp_Preview_Visible"))
+            ConverterKey("").SetValue("Completion_Status", "filecopy")
+            main.checkcomplete()
+            Assert.True(LogHas(main, "Conversion status of off.avi is: Copying"))
+            Assert.DoesNotContain(main.listLog.Items(1).BackColor, {Color.Green, Color.Red})
+            ConverterKey("").SetValue("Completion_Status", "failed")
+            main.checkcomplete()
+            Assert.Equal(Color.Red, main.listLog.Items(1).BackColor)
+            main.setJobSettings(0)
+            ConverterKey("").SetValue("Completion_Status", "ok")
+            main.checkcomplete()
+            Assert.Equal(Color.Green, main.listLog.Items(0).BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StatusShowsEverySecondAndFailedKillsTheConverter()
+        Using main As frmMain = StartMain()
+            Dim status As RegistryKey = ConverterKey("")
+            status.SetValue("Completion_Status", "filecopy")
+            status.Flush()
+            Assert.True(WaitFor(Function() main.lblStatus.Text = "ConvertXtoDVD Status: Copying Files...", 5))
+            Assert.Equal(main.lblStatus.Text, main.trayIcon.Text)
+            Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "30")
+            Dim converter As Process = Process.Start(Harness.Converter, "/file """ & NewFile("killed.avi") & """")
+            Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "1")
+            Assert.True(WaitFor(Function() main.lblStatus.Text = "ConvertXtoDVD Status: Converting...", 10))
+            status = ConverterKey("")
+            status.SetValue("Completion_Status", "failed")
+            status.Flush()
+            Assert.True(WaitFor(Function() converter.HasExited, 10))
+            Assert.Equal("ConvertXtoDVD Status: Failure!", main.trayIcon.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BatchPassesEachRowTypeAndRemovesTheFileList()
+        Using main As frmMain = StartMain()
+            main.tabPages.SelectTab(1)
+            main.txtDvdLoc.Text = WorkFolder
+            main.chkRemove.Checked = True
+            main.btnSave.PerformClick()
+            main.tabPages.SelectTab(0)
+            Dim video As String = NewFile("cmd.avi")
+            Dim project As String = NewFile("cmd.xToDVD")
+            main.addFile(video)
+            WhenShown(Of frmFileList)(Sub(dialog)
+                                          dialog.lstFiles.Items.Add(video)
+                                          dialog.btnOK.PerformClick()
+                                      End Sub)
+            main.btnAddFileList.PerformClick()
+            Dim list As String = main.listLog.Items(1).SubItems(1).Text
+            main.addProject(project)
+            Dim options As String = " /priority=" & main.txtPrior.Value & " /preview=" & main.chkPreview.Checked & " /overwrite=" & main.chkOverwrite.Checked & " /auto=true /close"
+            main.btnStart.PerformClick()
+            Assert.True(BatchEnded(main))
+            Assert.False(File.Exists(list))
+            Assert.Equal("/file " & video & options, File.ReadLines(video & ".txt").First())
+            Assert.Equal("/fl " & list & options, File.ReadLines(Path.Combine(WorkFolder, Path.GetFileName(list) & ".txt")).First())
+            Assert.Equal(project & options, File.ReadLines(project & ".txt").First())
+            main.tabPages.SelectTab(1)
+            main.chkRemove.Checked = False
+            main.btnSave.PerformClick()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub KillJobMovesOnAndKillBatchStopsTheRest()
+        Using main As frmMain = StartMain()
+            For Each name As String In {"k1.avi", "k2.avi", "k3.avi"}
+                main.addFile(NewFile(name))
+            Next
+            Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "30")
+            Try
+                main.btnStart.PerformClick()
+                Assert.True(WaitFor(Function() Process.GetProcessesByName("ConvertXtoDVD").Length > 0, 10))
+                main.killJob()
+                Assert.True(WaitFor(Function() LogHas(main, "Started converting: ""k2.avi""") AndAlso Process.GetProcessesByName("ConvertXtoDVD").Length > 0, 10))
+                Assert.Equal(Color.Red, main.listLog.Items(0).BackColor)
+                main.killBatch()
+                Assert.True(BatchEnded(main))
+                Assert.Empty(Process.GetProcessesByName("ConvertXtoDVD"))
+                Assert.True(LogHas(main, "User canceled batch process."))
+                Assert.False(LogHas(main, "Started converting: ""k3.avi"""))
+            Finally
+                Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "1")
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveLogAppendsEveryEntry()
+        Using main As frmMain = StartMain()
+            main.addLogEntry("An entry to save.")
+            main.saveLog()
+            Dim lines As String() = File.ReadAllLines(Path.Combine(Application.StartupPath, "ConvertX.log"))
+            Dim session As String() = lines.Skip(Array.FindLastIndex(lines, Function(line) line.EndsWith(" - Session Start=================="))).ToArray()
+            Dim entries As String() = main.lstLog.Items.Cast(Of ListViewItem).Select(Function(entry) entry.Text & " - " & entry.SubItems(1).Text).ToArray()
+            Assert.Equal(entries, session.Skip(1).Take(entries.Length).ToArray())
+            Assert.Equal(entries.Length + 2, session.Length)
+            Assert.EndsWith(" - Session End==================", session.Last())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExitRestoresTheConverterSettings()
+        Using main As frmMain = StartMain()
+            Dim preview As Object = ConverterKey("").GetValue("Dkp_Preview_Visible")
+            Dim folder As Object = ConverterKey("\settings").GetValue("Gen_Workingfolder")
+            main.addFile("restore.avi")
+            main.listLog.Items(0).SubItems(3).Text = If(preview = 1, "False", "True")
+            main.setJobSettings(0)
+            main.tabPages.SelectTab(1)
+            main.txtDvdLoc.Text = Path.Combine(WorkFolder, "elsewhere")
+            main.btnSave.PerformClick()
+            Assert.NotEqual(preview, ConverterKey("").GetValue("Dkp_Preview_Visible"))
+            main.setOriginalSettings()
+            Assert.Equal(preview, ConverterKey("").GetValue("Dkp_Preview_Visible"))
+            Assert.Equal(folder, ConverterKey("\settings").GetValue("Gen_Workingfolder"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HideAndShowKeepTheSession()
+        Using main As frmMain = StartMain()
+            ' Minimizing needs a window manager, which the tests' display has not.
+            main.HideCxBToolStripMenuItem.PerformClick()
+            Assert.False(main.ShowInTaskbar)
+            main.ShowCxBToolStripMenuItem.PerformClick()
+            Assert.True(main.ShowInTaskbar)
+            Assert.Single(main.lstLog.Items.Cast(Of ListViewItem).Where(Function(entry) entry.SubItems(1).Text = "ConvertXBatch started."))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HelpAndWebOpenTheirPagesInTheBrowser()
+        Using main As frmMain = StartMain()
+            Dim opened As String = Path.Combine(WorkFolder, "opened.txt")
+            Dim browser As String = NewFile("browser.sh")
+            File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & opened & """" & vbLf)
+            Process.Start("chmod", "+x """ & browser & """").WaitForExit()
+            Environment.SetEnvironmentVariable("BROWSER", browser)
+            main.HelpToolStripMenuItem1.PerformClick()
+            main.WebToolStripMenuItem.PerformClick()
+            Assert.True(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllLines(opened).Length = 2, 10))
+            Assert.Equal({"http://www.cxbatch-home.example", "http://www.cxbatch-home.example/?catid=2&blogid=1"}, File.ReadAllLines(opened).OrderBy(Function(url) url).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramAndClosesOnOK()
+        Using main As frmMain = StartMain()
+            Dim shown As String = Nothing
+            WhenShown(Of frmAbout)(Sub(dialog)
+                                       shown = dialog.lblName.Text
+                                       dialog.btnOK.PerformClick()
+                                   End Sub)
+            main.AboutToolStripMenuItem.PerformClick()
+            Assert.EndsWith(My.Application.Info.Version.ToString, shown)
         End Using
     End Sub
 
