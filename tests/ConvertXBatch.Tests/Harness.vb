@@ -15,6 +15,8 @@ Module Harness
             installed = True
         End If
         Dim main As New frmMain
+        ' Mono's NotifyIcon does not join the form's components, so it goes with the form here, as the program's exit disposes it.
+        AddHandler main.Disposed, Sub() main.trayIcon.Dispose()
         main.Show()
         Application.DoEvents()
         Return main

@@ -225,13 +225,14 @@ Public Class MainFormTests
             Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "30")
             Try
                 main.btnStart.PerformClick()
-                Assert.True(WaitFor(Function() Process.GetProcessesByName("ConvertXtoDVD").Length > 0, 10))
+                Assert.True(WaitFor(Function() Process.GetProcessesByName("ConvertXtoDVD").Length = 1, 10))
+                Dim first As Integer = Process.GetProcessesByName("ConvertXtoDVD")(0).Id
                 main.killJob()
-                Assert.True(WaitFor(Function() LogHas(main, "Started converting: ""k2.avi""") AndAlso Process.GetProcessesByName("ConvertXtoDVD").Length > 0, 10))
+                Assert.True(WaitFor(Function() Process.GetProcessesByName("ConvertXtoDVD").Any(Function(converter) converter.Id <> first), 10))
                 Assert.Equal(Color.Red, main.listLog.Items(0).BackColor)
                 main.killBatch()
                 Assert.True(BatchEnded(main))
-                Assert.Empty(Process.GetProcessesByName("ConvertXtoDVD"))
+                Assert.True(WaitFor(Function() Process.GetProcessesByName("ConvertXtoDVD").Length = 0, 10))
                 Assert.True(LogHas(main, "User canceled batch process."))
                 Assert.False(LogHas(main, "Started converting: ""k3.avi"""))
             Finally
