@@ -23,9 +23,13 @@ Public Class dlgSut
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        cxbRegKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\MelnoLix\ConvertXBatch", True)
-        cxbRegKey.SetValue("NoShutdown", "True")
-        cxbRegKey.Flush()
+        ' Without the key or the right to write it, Cancel still stops the countdown.
+        Try
+            cxbRegKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\MelnoLix\ConvertXBatch", True)
+            cxbRegKey.SetValue("NoShutdown", "True")
+            cxbRegKey.Flush()
+        Catch ex As Exception
+        End Try
         ' Stop ticks so shutDown cannot run after cancelling.
         Timer1.Enabled = False
         Me.Close()

@@ -13,7 +13,7 @@ Public Class frmFileList
         Dim file As New OpenFileDialog
         file.Multiselect = True
         file.Title = "Please select a movie file..."
-        file.Filter = "All ConvertXtoDVD Supported Files|*.avi;*.avs;*.dvr-ms;*.tivo;*.ps;*.ts;*.ifo;*.vob*.flv;*.;*.mkv;*.nsv;*.ogg;*.ogm;*.3gp;*.m4a;*.mov;*.mp4;*.mpeg;*.mpg;*.ram;*.rm;*.rmvb;*.asf;*.wmv;*.divx;*.xvid"
+        file.Filter = "All ConvertXtoDVD Supported Files|*.avi;*.avs;*.dvr-ms;*.tivo;*.ps;*.ts;*.ifo;*.vob;*.flv;*.;*.mkv;*.nsv;*.ogg;*.ogm;*.3gp;*.m4a;*.mov;*.mp4;*.mpeg;*.mpg;*.ram;*.rm;*.rmvb;*.asf;*.wmv;*.divx;*.xvid"
         file.ShowDialog(Me)
         lstFiles.Items.AddRange(file.FileNames)
 

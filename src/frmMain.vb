@@ -12,8 +12,8 @@ Public Class frmMain
     
     Dim myThread As Threading.Thread
     ''' <summary>
-    ''' Index of the listLog row most recently passed to setJobSettings. checkcomplete and the
-    ''' remove step in startBatch use it.
+    ''' Index of the listLog row most recently passed to setJobSettings, set again when its job
+    ''' ends. checkcomplete and the remove step in startBatch use it.
     ''' </summary>
     Dim currentIndex As Integer
     Dim frmMulti As New frmFileList
@@ -40,6 +40,7 @@ Public Class frmMain
     Dim origInfo As String
     Dim selectMessage As String = "You need to tick some files first!"
     Dim count As String
+    Dim exitConfirmed As Boolean
     Dim fileExt() As String = {"avi", "avs", "dvr-ms", "tivo", "ps", "ts", "ifo", "vob", "flv", "mkv", "nsv", "ogg", "ogm", "3gp", "m4a", "mpeg", "mpg", "ram", "rm", "rmvb", "asf", "wmv", "divx", "xvid"}
 
 #Region "Functions"
@@ -50,13 +51,14 @@ Public Class frmMain
     ''' </summary>
     Public Sub getOriginalSettings()
 
-        RegKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\VSO\ConvertXtoDVD", True)
+        ' Created when absent, as where the tool is not installed, so that Load reaches its message.
+        RegKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\VSO\ConvertXtoDVD")
         RegKey.SetValue("Completion_Status", "idle")
-        origPreview = RegKey.GetValue("Dkp_Preview_Visible")
-        origLog = RegKey.GetValue("Dkp_Log_Visible")
-        origInfo = RegKey.GetValue("Dkp_Info_Visible")
-        RegKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\VSO\ConvertXtoDVD\settings", True)
-        origDvdLoc = RegKey.GetValue("Gen_Workingfolder")
+        origPreview = RegKey.GetValue("Dkp_Preview_Visible", 0)
+        origLog = RegKey.GetValue("Dkp_Log_Visible", 0)
+        origInfo = RegKey.GetValue("Dkp_Info_Visible", 0)
+        RegKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\VSO\ConvertXtoDVD\settings")
+        origDvdLoc = RegKey.GetValue("Gen_Workingfolder", "")
         addLogEntry("Backed up ConvertXtoDVD Settings.")
 
     End Sub
@@ -91,7 +93,7 @@ Public Class frmMain
         Dim file As New OpenFileDialog
         file.Multiselect = True
         file.Title = "Please select a movie file..."
-        file.Filter = "All ConvertXtoDVD Supported Files|*.avi;*.avs;*.dvr-ms;*.tivo;*.ps;*.ts;*.ifo;*.vob*.flv;*.;*.mkv;*.nsv;*.ogg;*.ogm;*.3gp;*.m4a;*.mov;*.mp4;*.mpeg;*.mpg;*.ram;*.rm;*.rmvb;*.asf;*.wmv;*.divx;*.xvid"
+        file.Filter = "All ConvertXtoDVD Supported Files|*.avi;*.avs;*.dvr-ms;*.tivo;*.ps;*.ts;*.ifo;*.vob;*.flv;*.;*.mkv;*.nsv;*.ogg;*.ogm;*.3gp;*.m4a;*.mov;*.mp4;*.mpeg;*.mpg;*.ram;*.rm;*.rmvb;*.asf;*.wmv;*.divx;*.xvid"
         file.ShowDialog(Me)
         ' FileName is empty when the dialog is cancelled, so nothing is added.
         If file.FileName = "" Then Exit Sub
@@ -249,7 +251,10 @@ Public Class frmMain
             ' Every launch runs the next line first. Example for a File row: /file "C:\v\a.avi"
             ' /priority=4 /preview=True /overwrite=False /auto=true /close. A Multi row uses /fl
             ' instead of /file. A Project row passes only the quoted path.
-            For Each item In listLog.Items
+            ' A copy of the rows, so that deleting, clearing or moving rows meanwhile does not end the
+            ' loop. A row deleted before its turn is skipped.
+            For Each item In New ArrayList(listLog.Items)
+                If item.ListView Is Nothing Then Continue For
                 RegKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\VSO\ConvertXtoDVD", True)
                 ' The status is reset before each launch. Without this, the previous job's "ok" or
                 ' "failed" would be read as this job's result. A leftover "failed" would also make
@@ -272,6 +277,8 @@ Public Class frmMain
                 ' Jobs run strictly one after another. killJob and statTimer end the tool's
                 ' process, which makes this return so the loop moves on to the next row.
                 proc.WaitForExit()
+                ' The row may have moved while the job ran.
+                currentIndex = item.Index
                 ' checkcomplete reads the status only after the process exits. If the tool never
                 ' updated it, the "converting" written above is still there and the row is not
                 ' coloured.
@@ -345,7 +352,8 @@ Public Class frmMain
     ''' </summary>
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        Dim mExit As Integer = MsgBox("Are you sure you want to exit? All jobs will be cancelled.", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Exit?")
+        ' The tray's Exit has already asked, or exits without asking while the window shows.
+        Dim mExit As Integer = If(exitConfirmed, MsgBoxResult.Yes, MsgBox("Are you sure you want to exit? All jobs will be cancelled.", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Exit?"))
         If mExit = MsgBoxResult.Yes Then
 
             If defSaveLog Then saveLog()
@@ -389,7 +397,7 @@ Public Class frmMain
         cxbRegKey.CreateSubKey("MelnoLix\ConvertXBatch")
         cxbRegKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\MelnoLix\ConvertXBatch", True)
         statTimer.Enabled = True
-        RegKey = Registry.LocalMachine.OpenSubKey("Software\VSO", True)
+        RegKey = Registry.LocalMachine.CreateSubKey("Software\VSO")
         xPath = RegKey.GetValue("ConvertXToDVD")
         txtLocation.Text = xPath
         ' GetValue returns Nothing when the install path is absent. In VB, Nothing = "" is True,
@@ -453,6 +461,7 @@ Public Class frmMain
 
     Private Sub StartConverToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartConverToolStripMenuItem.Click
 
+        If myThread IsNot Nothing AndAlso myThread.IsAlive Then Exit Sub
         For Each item As ListViewItem In listLog.Items
             item.BackColor = Color.White
             item.ForeColor = Color.Black
@@ -498,6 +507,7 @@ Public Class frmMain
                 End Try
                 setOriginalSettings()
                 RegKey.Close()
+                exitConfirmed = True
                 Application.Exit()
 
             End If
@@ -512,6 +522,7 @@ Public Class frmMain
             End Try
             setOriginalSettings()
             RegKey.Close()
+            exitConfirmed = True
             Application.Exit()
 
         End If
@@ -581,6 +592,7 @@ Public Class frmMain
 
     Private Sub btnStart_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
 
+        If myThread IsNot Nothing AndAlso myThread.IsAlive Then Exit Sub
         For Each item As ListViewItem In listLog.Items
             item.BackColor = Color.White
             item.ForeColor = Color.Black
@@ -742,7 +754,7 @@ Public Class frmMain
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
 
         Dim folder As New FolderBrowserDialog
-        folder.ShowDialog()
+        If folder.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         txtDvdLoc.Text = folder.SelectedPath
         dvdLoc = txtDvdLoc.Text
 
@@ -929,7 +941,9 @@ Public Class frmMain
             Case "failed"
                 lblStatus.Text = "ConvertXtoDVD Status: Failure!"
                 trayIcon.Text = "ConvertXtoDVD Status: Failure!"
-                killDVD()
+                ' Only while a batch runs: a "failed" left from an earlier batch spares a converter
+                ' started by hand.
+                If myThread IsNot Nothing AndAlso myThread.IsAlive Then killDVD()
         End Select
         
     End Sub

@@ -6,13 +6,13 @@ Module Harness
 
     Public ReadOnly Converter As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/ConvertXtoDVD/bin/Debug/net48/ConvertXtoDVD"))
     Public ReadOnly WorkFolder As String = Path.Combine(Path.GetTempPath(), "cxb-dvd-" & Process.GetCurrentProcess().Id)
-    Private installed As Boolean
+    Public Installed As Boolean
 
     Function StartMain() As frmMain
-        If Not installed Then
+        If Not Installed Then
             Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "1")
             Process.Start(Converter, "/install """ & WorkFolder & """").WaitForExit()
-            installed = True
+            Installed = True
         End If
         Dim main As New frmMain
         ' Mono's NotifyIcon does not join the form's components, so it goes with the form here, as the program's exit disposes it.
@@ -62,6 +62,22 @@ Module Harness
                                End Sub
         timer.Start()
     End Sub
+
+    ''' <summary>Presses button on every message box titled title until disposed; Tag counts the boxes.</summary>
+    Function Answer(ByVal title As String, ByVal button As String) As Timer
+        Dim timer As New Timer With {.Interval = 100, .Tag = 0}
+        AddHandler timer.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms
+                                       If box.Text = title AndAlso box.Visible Then
+                                           timer.Tag += 1
+                                           box.Controls.OfType(Of Button).First(Function(choice) choice.Text = button).PerformClick()
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Return timer
+    End Function
 
     Function LogHas(ByVal main As frmMain, ByVal text As String) As Boolean
         For Each entry As ListViewItem In main.lstLog.Items

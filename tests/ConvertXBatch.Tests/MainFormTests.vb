@@ -8,6 +8,21 @@ Public Class MainFormTests
             Assert.True(LogHas(main, "Backed up ConvertXtoDVD Settings."))
             Assert.Equal("idle", ConverterKey("").GetValue("Completion_Status"))
         End Using
+        ' Without the converter: its message, Start disabled, and the backup and restore still run.
+        Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\VSO")
+        Registry.LocalMachine.DeleteSubKeyTree("Software\VSO")
+        Try
+            Using woops As Timer = Answer("Woops!", "OK"), main As frmMain = StartMain()
+                Assert.Equal(1, woops.Tag)
+                Assert.False(main.btnStart.Enabled)
+                Assert.True(LogHas(main, "Backed up ConvertXtoDVD Settings."))
+                main.setOriginalSettings()
+            End Using
+        Finally
+            ' The next start installs again, but this process keeps its copy of the install path's key.
+            Registry.LocalMachine.CreateSubKey("Software\VSO").SetValue("ConvertXToDVD", Converter)
+            Installed = False
+        End Try
     End Sub
 
     <Fact>
@@ -80,15 +95,34 @@ Public Class MainFormTests
             main.chkShut.Checked = True
             main.chkShut.Checked = False
         End Using
+        ' Cancel closes the countdown even when the program's key has gone.
+        Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\MelnoLix\ConvertXBatch")
+        Using shutDialog As New dlgSut
+            shutDialog.Show()
+            shutDialog.btnCancel.PerformClick()
+            Assert.False(shutDialog.Visible)
+        End Using
     End Sub
 
     <Fact>
     Public Sub BatchColoursDoneRowsGreenAndFailedRowsRed()
         Using main As frmMain = StartMain()
+            main.addFile(NewFile("done.avi"))
             main.addFile(NewFile("present.avi"))
+            main.addFile(NewFile("deleted.avi"))
             main.addFile(Path.Combine(WorkFolder, "missing.avi"))
             main.btnStart.PerformClick()
+            ' Rows deleted while the batch runs, and Start pressed again, leave the one batch going.
+            Assert.True(WaitFor(Function() LogHas(main, "Started converting: ""present.avi""")))
+            main.listLog.Items(0).Checked = True
+            main.listLog.Items(2).Checked = True
+            main.tabPages.SelectTab(0)
+            main.btnDelete.PerformClick()
+            main.btnStart.PerformClick()
             Assert.True(BatchEnded(main))
+            Assert.Equal({"present.avi", "missing.avi"}, Column(main, 1).Select(Function(file) Path.GetFileName(file)).ToArray())
+            Assert.False(File.Exists(Path.Combine(WorkFolder, "deleted.avi.txt")))
+            Assert.Single(main.lstLog.Items.Cast(Of ListViewItem).Where(Function(entry) entry.SubItems(1).Text = "Started converting: ""done.avi"""))
             Assert.Equal(Color.Green, main.listLog.Items(0).BackColor)
             Assert.Equal(Color.Red, main.listLog.Items(1).BackColor)
         End Using
@@ -174,14 +208,27 @@ Public Class MainFormTests
             Assert.True(WaitFor(Function() main.lblStatus.Text = "ConvertXtoDVD Status: Copying Files...", 5))
             Assert.Equal(main.lblStatus.Text, main.trayIcon.Text)
             Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "30")
-            Dim converter As Process = Process.Start(Harness.Converter, "/file """ & NewFile("killed.avi") & """")
-            Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "1")
-            Assert.True(WaitFor(Function() main.lblStatus.Text = "ConvertXtoDVD Status: Converting...", 10))
-            status = ConverterKey("")
-            status.SetValue("Completion_Status", "failed")
-            status.Flush()
-            Assert.True(WaitFor(Function() converter.HasExited, 10))
-            Assert.Equal("ConvertXtoDVD Status: Failure!", main.trayIcon.Text)
+            Try
+                Dim byHand As Process = Process.Start(Harness.Converter, "/file """ & NewFile("byhand.avi") & """")
+                Assert.True(WaitFor(Function() main.lblStatus.Text = "ConvertXtoDVD Status: Converting...", 10))
+                status = ConverterKey("")
+                status.SetValue("Completion_Status", "failed")
+                status.Flush()
+                ' With no batch running, a "failed" kills no converter; in a batch it kills them all.
+                Assert.True(WaitFor(Function() main.trayIcon.Text = "ConvertXtoDVD Status: Failure!", 5))
+                Assert.False(WaitFor(Function() byHand.HasExited, 3))
+                main.addFile(NewFile("killed.avi"))
+                main.btnStart.PerformClick()
+                Assert.True(WaitFor(Function() main.lblStatus.Text = "ConvertXtoDVD Status: Converting...", 10))
+                status = ConverterKey("")
+                status.SetValue("Completion_Status", "failed")
+                status.Flush()
+                Assert.True(WaitFor(Function() byHand.HasExited, 10))
+                Assert.True(BatchEnded(main))
+                Assert.Equal(Color.Red, main.listLog.Items(0).BackColor)
+            Finally
+                Environment.SetEnvironmentVariable("CONVERTXTODVD_SECONDS", "1")
+            End Try
         End Using
     End Sub
 
@@ -267,7 +314,11 @@ Public Class MainFormTests
             main.txtDvdLoc.Text = Path.Combine(WorkFolder, "elsewhere")
             main.btnSave.PerformClick()
             Assert.NotEqual(preview, ConverterKey("").GetValue("Dkp_Preview_Visible"))
-            main.setOriginalSettings()
+            ' With the window showing, the tray's Exit leaves without asking.
+            Using confirm As Timer = Answer("Exit?", "No")
+                main.ExitToolStripMenuItem1.PerformClick()
+                Assert.Equal(0, confirm.Tag)
+            End Using
             Assert.Equal(preview, ConverterKey("").GetValue("Dkp_Preview_Visible"))
             Assert.Equal(folder, ConverterKey("\settings").GetValue("Gen_Workingfolder"))
         End Using
