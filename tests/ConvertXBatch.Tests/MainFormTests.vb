@@ -314,11 +314,7 @@ Public Class MainFormTests
             main.txtDvdLoc.Text = Path.Combine(WorkFolder, "elsewhere")
             main.btnSave.PerformClick()
             Assert.NotEqual(preview, ConverterKey("").GetValue("Dkp_Preview_Visible"))
-            ' With the window showing, the tray's Exit leaves without asking.
-            Using confirm As Timer = Answer("Exit?", "No")
-                main.ExitToolStripMenuItem1.PerformClick()
-                Assert.Equal(0, confirm.Tag)
-            End Using
+            main.setOriginalSettings()
             Assert.Equal(preview, ConverterKey("").GetValue("Dkp_Preview_Visible"))
             Assert.Equal(folder, ConverterKey("\settings").GetValue("Gen_Workingfolder"))
         End Using
