@@ -80,8 +80,10 @@ Module Harness
     End Function
 
     Function LogHas(ByVal main As frmMain, ByVal text As String) As Boolean
-        For Each entry As ListViewItem In main.lstLog.Items
-            If entry.SubItems(1).Text = text Then Return True
+        ' The batch thread adds entries meanwhile: read by index, and skip one whose message is not in yet.
+        For index As Integer = 0 To main.lstLog.Items.Count - 1
+            Dim entry As ListViewItem = main.lstLog.Items(index)
+            If entry.SubItems.Count > 1 AndAlso entry.SubItems(1).Text = text Then Return True
         Next
         Return False
     End Function
