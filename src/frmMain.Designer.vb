@@ -42,7 +42,7 @@ Partial Class frmMain
         Me.btnOverwriteOff = New System.Windows.Forms.Button
         Me.txtDvdLoc = New System.Windows.Forms.TextBox
         Me.btnBrowse = New System.Windows.Forms.Button
-        Me.Button3 = New System.Windows.Forms.Button
+        Me.btnKillBatch = New System.Windows.Forms.Button
         Me.btnKilJob = New System.Windows.Forms.Button
         Me.chkInfo = New System.Windows.Forms.CheckBox
         Me.chkLog = New System.Windows.Forms.CheckBox
@@ -314,15 +314,15 @@ Partial Class frmMain
         Me.ToolTip1.SetToolTip(Me.btnBrowse, "Browse for folder.")
         Me.btnBrowse.UseVisualStyleBackColor = True
         '
-        'Button3
+        'btnKillBatch
         '
-        Me.Button3.Location = New System.Drawing.Point(84, 284)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(75, 23)
-        Me.Button3.TabIndex = 3
-        Me.Button3.Text = "Kill &Batch"
-        Me.ToolTip1.SetToolTip(Me.Button3, "Kills the entire batch process.")
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.btnKillBatch.Location = New System.Drawing.Point(84, 284)
+        Me.btnKillBatch.Name = "btnKillBatch"
+        Me.btnKillBatch.Size = New System.Drawing.Size(75, 23)
+        Me.btnKillBatch.TabIndex = 3
+        Me.btnKillBatch.Text = "Kill &Batch"
+        Me.ToolTip1.SetToolTip(Me.btnKillBatch, "Kills the entire batch process.")
+        Me.btnKillBatch.UseVisualStyleBackColor = True
         '
         'btnKilJob
         '
@@ -724,7 +724,7 @@ Partial Class frmMain
         'TabPage3
         '
         Me.TabPage3.Controls.Add(Me.lblStatus)
-        Me.TabPage3.Controls.Add(Me.Button3)
+        Me.TabPage3.Controls.Add(Me.btnKillBatch)
         Me.TabPage3.Controls.Add(Me.btnKilJob)
         Me.TabPage3.Controls.Add(Me.btnClearLog)
         Me.TabPage3.Controls.Add(Me.lstLog)
@@ -880,7 +880,7 @@ Partial Class frmMain
     Friend WithEvents JobControlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CancelCurrentJobToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CancelEntireBatchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents btnKillBatch As System.Windows.Forms.Button
     Friend WithEvents btnKilJob As System.Windows.Forms.Button
     Friend WithEvents chkLog As System.Windows.Forms.CheckBox
     Friend WithEvents chkInfo As System.Windows.Forms.CheckBox

@@ -858,7 +858,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub btnKillBatch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnKillBatch.Click
 
         Dim mBox As Integer = MsgBox("Are you sure?", vbQuestion + vbYesNo, "Kill?")
         If mBox = vbYes Then
@@ -949,7 +949,7 @@ Public Class frmMain
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearLog.Click
+    Private Sub btnClearLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearLog.Click
 
         Dim mBox As Integer = MsgBox("Are you sure?", vbQuestion + vbYesNo, "Clear?")
         If mBox = vbYes Then
