@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 
 Public Class dlgSut
     Dim cxbRegKey As RegistryKey
-    Dim count As New Integer
+    Dim count As Integer
     Sub New()
         ' Must match the "30 seconds" text in the designer label.
         count = 30

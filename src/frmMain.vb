@@ -224,10 +224,9 @@ Public Class frmMain
     ''' <summary>
     ''' For example, "C:\v\a.avi" gives "a.avi".
     ''' </summary>
-    Public Function GetFileName(ByVal File As String) As Object
+    Public Function GetFileName(ByVal File As String) As String
 
-        Dim name As String = Path.GetFileName(File)
-        Return name
+        Return Path.GetFileName(File)
 
     End Function
 
@@ -636,7 +635,7 @@ Public Class frmMain
         ' files as Project rows.
         For Each File As String In e.Data.GetData(DataFormats.FileDrop)
             For Each fe In fileExt
-                If File.ToLower.EndsWith(fe.ToString) Then addFile(File)
+                If File.ToLower.EndsWith(fe) Then addFile(File)
             Next
             If File.ToLower.EndsWith("txt") Then
                 addMulti(File)
